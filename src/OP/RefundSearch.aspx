@@ -78,7 +78,7 @@
                          <Columns>
                              <asp:TemplateField HeaderText="Sl#" HeaderStyle-HorizontalAlign="Left" HeaderStyle-Width="3%">
                                  <ItemTemplate>
-                                    <%# Container.DataItemIndex + 1 %>
+                                    <%# grdPatients.PageIndex * grdPatients.PageSize + Container.RowIndex + 1 %>
                                 </ItemTemplate>
                              </asp:TemplateField>
                              <asp:BoundField DataField="RFD_DATE" HeaderText="Refund Date" HeaderStyle-HorizontalAlign="Left" ItemStyle-HorizontalAlign="Left" HeaderStyle-Width="15%" />
