@@ -185,22 +185,22 @@ Namespace ASP
             Dim searchButton As Button
             Dim clearButton As HtmlButton
             Dim parser As IParserAccessor = searchDiv
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2256, 33, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2400, 33, True))
             patientIdText = __BuildControltxtPatientID()
             parser.AddParsedSubObject(patientIdText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2427, 49, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2571, 49, True))
             patientNameText = __BuildControltxtPatientName()
             parser.AddParsedSubObject(patientNameText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2616, 45, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2760, 45, True))
             refundText = __BuildControltxtRefund()
             parser.AddParsedSubObject(refundText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2814, 48, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2958, 48, True))
             refundDateText = __BuildControltxtRefdate()
             parser.AddParsedSubObject(refundDateText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2985, 46, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3129, 46, True))
             advanceText = __BuildControltxtAdvno()
             parser.AddParsedSubObject(advanceText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3184, 37, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3328, 37, True))
             pageHidden = __BuildControlhdnpage()
             parser.AddParsedSubObject(pageHidden)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
@@ -209,7 +209,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl("                                    " & vbCrLf & "                                    "))
             clearButton = __BuildControlbtnClear()
             parser.AddParsedSubObject(clearButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3807, 14, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3951, 14, True))
             Return searchDiv
         End Function
 
@@ -581,7 +581,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "   " & vbCrLf & "                <div id=""SummaryDiv"" style=""height: 500px; width: 100%; padding: 3px;margin-top: 35px;box-sizing:border-box;"">" & vbCrLf & "                    "))
             hidden = __BuildControlhidHeight()
             parser.AddParsedSubObject(hidden)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1746, 22, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1890, 22, True))
             progress = __BuildControlUpdateProgess1()
             parser.AddParsedSubObject(progress)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "        "))
@@ -601,11 +601,11 @@ Namespace ASP
         End Sub
 
         Private Sub __Render__control1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
-            Me.WriteUTF8ResourceString(__w, 108, 860, True)
+            Me.WriteUTF8ResourceString(__w, 108, 1004, True)
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("Module")))
             __w.Write("');" & vbCrLf & "                   " & vbCrLf & "                }" & vbCrLf & vbCrLf & "            });" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "            $('body').on('click', '#btnDialogClose,#btnclose', '', function () {" & vbCrLf & "                window.parent.$(""#CallingPageDiv"").attr('src', ""../OP/AdvanceRefund.aspx?Module="" + '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("Module")))
-            Me.WriteUTF8ResourceString(__w, 1328, 87, True)
+            Me.WriteUTF8ResourceString(__w, 1472, 87, True)
             parameterContainer.Controls(0).RenderControl(__w)
             __w.Write(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf)
         End Sub

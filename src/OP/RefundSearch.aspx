@@ -5,14 +5,16 @@
 <head>
     <link href="../LH/CAS.css" rel="stylesheet" type="text/css" />
     <script src="../LH/Js/CAS.js" type="text/javascript"></script>
-    <script src="../Scripts/jquery-1.3.2.min.js" type="text/javascript"></script>
+    <script src="../Scripts/jquery.min.js" type="text/javascript"></script>
+    <script src="../Scripts/jquery-ui.min.js" type="text/javascript"></script>
+    <link href="../Scripts/jquery-ui.min.css" rel="stylesheet" type="text/css" />
     <script type="text/javascript">
         $(document).ready(function () {
-            $('#GridHeader tr, #GridData tr').click(function () {
-                $('#GridHeader tr, #GridData tr').removeClass("row_selected");
+            $('body').on('click', '#grdPatients tr', function () {
+                $('#grdPatients tr').removeClass("row_selected");
                 $(this).addClass('row_selected');
             });
-            $('#GridHeader tr, #GridData tr').dblclick(function SetValueToPage(e) {
+            $('body').on('dblclick', '#grdPatients tr', function SetValueToPage(e) {
                 var sta = $(".row_selected").find('#rfslno').data("rfslno");
                 if (sta != undefined) {
                     window.parent.$("#CallingPageDiv").attr('src', "../OP/AdvanceRefund.aspx?RfSlno=" + sta + "&Module=" + '<%=HttpUtility.JavaScriptStringEncode(Request("Module"))%>');
