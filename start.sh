@@ -22,7 +22,7 @@ if [ -z "$(psql -h localhost -p 5433 -U postgres -tAc "SELECT 1 FROM pg_database
 fi
 
 [ -f run/mono.pid ] && kill "$(cat run/mono.pid)" 2>/dev/null && sleep 1
-MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$root/src" /socket=tcp:127.0.0.1:9000 \
+nohup fastcgi-mono-server4 /applications=/:"$root/src" /socket=tcp:127.0.0.1:9000 \
     > run/mono.log 2>&1 &
 echo $! > run/mono.pid
 [ -f run/nginx.pid ] && nginx -p "$root/run/" -c "$root/nginx.conf" -s stop 2>/dev/null && sleep 1
