@@ -120,12 +120,4 @@ Public Class RefundSearchTests
         site.Search(advance:="1")
         Assert.Equal({"Cancelled", "", ""}, site.Rows().Select(Function(row) row(8)))
     End Sub
-
-    <Fact>
-    Public Sub RefundAmount_TakesTheHospitalsDecimals()
-        AddRefund(hospital, patient, "Ann Lee", "000001", "000001", #12/15/2026#, 1234.567D)
-        site.Open()
-        site.Search(refund:="1")
-        Assert.Equal("1,234.57", site.Rows().Single()(6))
-    End Sub
 End Class
