@@ -33,10 +33,10 @@ Public Class RefundSearchTests
 
     <Fact>
     Public Sub Search_ByPartOfTheName_ShowsTheRefund()
-        AddRefund(hospital, patient, "John Smith", "000007", "000003", #12/15/2026#, 123.4D)
+        AddRefund(hospital, patient, "John Smith <Jr>", "000007", "000003", #12/15/2026#, 123.4D)
         site.Open()
         site.Search(name:="hn sM")
-        Assert.Equal({"1", "15/12/2026", "000003", "000007", patient, "Mr. John Smith", "123.40", "500", ""}, site.Rows().Single())
+        Assert.Equal({"1", "15/12/2026", "000003", "000007", patient, "Mr. John Smith &lt;Jr&gt;", "123.40", "500", ""}, site.Rows().Single())
         Assert.Contains("dateload();", site.Scripts)
     End Sub
 

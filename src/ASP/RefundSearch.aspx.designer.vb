@@ -346,7 +346,7 @@ Namespace ASP
             Dim container As IDataItemContainer
             Dim nameLabel As Label = CType(sender, Label)
             container = CType(nameLabel.BindingContainer, IDataItemContainer)
-            nameLabel.Text = Convert.ToString(Me.Eval("SAC_ALIAS").ToString().Replace(".", "") & ". " & Me.Eval("PTC_PTNAME"), CultureInfo.CurrentCulture)
+            nameLabel.Text = Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("SAC_ALIAS").ToString().Replace(".", "") & ". " & Me.Eval("PTC_PTNAME")), CultureInfo.CurrentCulture)
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>

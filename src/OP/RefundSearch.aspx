@@ -91,7 +91,7 @@
                                  <ItemTemplate>
                                  <input id="rfslno" type="hidden"  data-rfslno='<%# Eval("RFC_SLNO") %>' class ="noclass" />
                                     <asp:Label ID="PTC_PTNAME" runat="server" CssClass="spnPatientName"
-                                     Text='<%# Eval("SAC_ALIAS").ToString.Replace(".","") & ". " & Eval("PTC_PTNAME") %>'></asp:Label>
+                                     Text='<%#: Eval("SAC_ALIAS").ToString.Replace(".","") & ". " & Eval("PTC_PTNAME") %>'></asp:Label>
                                 </ItemTemplate>
                                 <HeaderStyle HorizontalAlign="Left" />
                                 <ItemStyle HorizontalAlign="Left" CssClass="PInfoTd" />
