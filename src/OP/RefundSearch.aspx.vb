@@ -10,7 +10,7 @@ Public Partial Class OP_RefundSearch
 
     Dim _Criteria As New Criteria
 
-    Dim _HospitalDto As New HospitalDto
+    Dim _HospitalDto As HospitalDto
     Dim _HospitalBll As New HospitalBLL
 
     Dim _genFun As New GenFunction
@@ -49,7 +49,6 @@ Public Partial Class OP_RefundSearch
 
 
         Dim myDs As DataTable
-        Dim patientNumber As String
         Dim convertedDate As Date
         Dim strEvent As String = ""
 
@@ -72,8 +71,7 @@ Public Partial Class OP_RefundSearch
             End If
 
             If txtPatientID.Value.Trim <> "" Then
-                patientNumber = _PatientBLL.PatientNumberConvert(txtPatientID.Value.Trim)
-                txtPatientID.Value = patientNumber
+                txtPatientID.Value = _PatientBLL.PatientNumberConvert(txtPatientID.Value.Trim)
                 strEvent = strEvent & " and OPADVANCE.pt_no ='" & txtPatientID.Value.Trim.Replace("'", "''") & "'"
             End If
 
@@ -87,13 +85,11 @@ Public Partial Class OP_RefundSearch
                 strEvent = strEvent & " and to_date('" & convertedDate.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59',  'dd/MM/yyyy hh24:mi:ss')  "
             End If
 
-            myDs = New OPRefundBLL().RefundSearch(strEvent)
+            myDs = _OPRefundBLL.RefundSearch(strEvent)
 
             If myDs.Rows.Count > 0 Then
-                Dim amount As String
                 For Each dr As DataRow In myDs.Rows
-                    amount = FormatNumber(dr("RFN_AMT"), CInt(decimalCount), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                    dr("RFN_AMT") = amount
+                    dr("RFN_AMT") = FormatNumber(dr("RFN_AMT"), CInt(decimalCount), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                 Next
 
                 If Val(hidHeight.Value) > 1 Then
@@ -118,7 +114,7 @@ Public Partial Class OP_RefundSearch
     End Sub
 
     Protected Sub grdPatients_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles grdPatients.PageIndexChanging
-        grdPatients.PageIndex = e.NewPageIndex()
+        grdPatients.PageIndex = e.NewPageIndex
 
         SearchRefund()
     End Sub
