@@ -48,9 +48,9 @@ Public Partial Class OP_RefundSearch
         Dim _PatientBLL As New PatientBLL
 
 
-        Dim myDs As DataTable
+        Dim refunds As DataTable
         Dim convertedDate As Date
-        Dim strEvent As String = ""
+        Dim condition As String = ""
 
         If txtAdvno.Value.Trim = "" And txtPatientID.Value.Trim = "" And txtPatientName.Value.Trim = "" And txtRefund.Value = "" And txtRefdate.Value = "" Then
             grdPatients.DataSource = Nothing
@@ -58,37 +58,37 @@ Public Partial Class OP_RefundSearch
             RunScript("ShowError('Warning','Please enter at least one criteria.')")
             RunScript("dateload();$('#txtPatientID').focus();")
         Else
-            strEvent = strEvent & " REFUNDOPADVANCE.mh_code ='" & IIf(Session("HoCode") <> Nothing, Session("HoCode"), "") & "'"
+            condition = condition & " REFUNDOPADVANCE.mh_code ='" & IIf(Session("HoCode") <> Nothing, Session("HoCode"), "") & "'"
 
             If txtRefund.Value.Trim <> "" Then
                 txtRefund.Value = txtRefund.Value.Replace("'", "").PadLeft(6, "0")
-                strEvent = strEvent & " and REFUNDOPADVANCE.rf_no ='" & txtRefund.Value.Trim & "'"
+                condition = condition & " and REFUNDOPADVANCE.rf_no ='" & txtRefund.Value.Trim & "'"
             End If
 
             If txtAdvno.Value.Trim <> "" Then
                 txtAdvno.Value = txtAdvno.Value.Replace("'", "").PadLeft(6, "0")
-                strEvent = strEvent & " and OPADVANCE.ar_no = '" & txtAdvno.Value & "'"
+                condition = condition & " and OPADVANCE.ar_no = '" & txtAdvno.Value & "'"
             End If
 
             If txtPatientID.Value.Trim <> "" Then
                 txtPatientID.Value = _PatientBLL.PatientNumberConvert(txtPatientID.Value.Trim)
-                strEvent = strEvent & " and OPADVANCE.pt_no ='" & txtPatientID.Value.Trim.Replace("'", "''") & "'"
+                condition = condition & " and OPADVANCE.pt_no ='" & txtPatientID.Value.Trim.Replace("'", "''") & "'"
             End If
 
             If txtPatientName.Value <> "" Then
-                strEvent = strEvent & " and  upper(trim(Patient.PTC_PTNAME)) like '%" & txtPatientName.Value.ToUpper.Replace("'", "''") & "%'"
+                condition = condition & " and  upper(trim(Patient.PTC_PTNAME)) like '%" & txtPatientName.Value.ToUpper.Replace("'", "''") & "%'"
             End If
 
             If txtRefdate.Value <> Nothing Then
                 _genFun.ConvertToDate(txtRefdate.Value, convertedDate, "dd/MM/yyyy")
-                strEvent = strEvent & " and REFUNDOPADVANCE.RFD_DATE between to_date('" & convertedDate.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00',  'dd/MM/yyyy hh24:mi:ss')"
-                strEvent = strEvent & " and to_date('" & convertedDate.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59',  'dd/MM/yyyy hh24:mi:ss')  "
+                condition = condition & " and REFUNDOPADVANCE.RFD_DATE between to_date('" & convertedDate.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00',  'dd/MM/yyyy hh24:mi:ss')"
+                condition = condition & " and to_date('" & convertedDate.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59',  'dd/MM/yyyy hh24:mi:ss')  "
             End If
 
-            myDs = _OPRefundBLL.RefundSearch(strEvent)
+            refunds = _OPRefundBLL.RefundSearch(condition)
 
-            If myDs.Rows.Count > 0 Then
-                For Each dr As DataRow In myDs.Rows
+            If refunds.Rows.Count > 0 Then
+                For Each dr As DataRow In refunds.Rows
                     dr("RFN_AMT") = FormatNumber(dr("RFN_AMT"), CInt(decimalCount), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                 Next
 
@@ -96,7 +96,7 @@ Public Partial Class OP_RefundSearch
                     grdPatients.PageSize = Val(hidHeight.Value)
                 End If
 
-                grdPatients.DataSource = myDs
+                grdPatients.DataSource = refunds
                 grdPatients.DataBind()
 
             Else
