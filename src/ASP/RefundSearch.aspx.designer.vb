@@ -325,9 +325,7 @@ Namespace ASP
         End Function
 
         Public Sub __DataBind__control18(ByVal sender As Object, ByVal e As EventArgs)
-            Dim container As IDataItemContainer
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            container = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("RFC_SLNO"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -343,10 +341,8 @@ Namespace ASP
         End Function
 
         Public Sub __DataBinding__control19(ByVal sender As Object, ByVal e As EventArgs)
-            Dim container As IDataItemContainer
             Dim nameLabel As Label = CType(sender, Label)
-            container = CType(nameLabel.BindingContainer, IDataItemContainer)
-            nameLabel.Text = Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("SAC_ALIAS").ToString().Replace(".", "") & ". " & Me.Eval("PTC_PTNAME")), CultureInfo.CurrentCulture)
+            nameLabel.Text = System.Web.HttpUtility.HtmlEncode(Me.Eval("SAC_ALIAS").ToString().Replace(".", "") & ". " & Me.Eval("PTC_PTNAME"))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
