@@ -1,4 +1,4 @@
-''' <summary>The refund search page's jobs and the rules they rest on, against the started site.</summary>
+''' <summary>What the refund search page does, and the rules it rests on, against the started site.</summary>
 Public Class RefundSearchTests
     Private ReadOnly hospital As String = NewHospital()
     Private ReadOnly patient As String = NewNumber(10)
